@@ -18,7 +18,8 @@ Public Class Form1
         Try
             FileOpen(1, "config.cfg", OpenMode.Input)
         Catch ex As Exception
-            MsgBox(ex)
+            MsgBox(ex.Message)
+            Exit Sub
         End Try
 
         ' The config file is read by position: server, database, Persist Security Info value, user
