@@ -24,15 +24,17 @@ Public Class Form1
 
         ' The config file is read by position: server, database, Persist Security Info value, user
         ' ID, password, input path and output path, one per line in that order.
-        svr = LineInput(1)
-        dba = LineInput(1)
-        input = LineInput(1)
-        uid = LineInput(1)
-        upw = LineInput(1)
-        inputpath = LineInput(1)
-        outputpath = LineInput(1)
-
-        FileClose(1)
+        Try
+            svr = LineInput(1)
+            dba = LineInput(1)
+            input = LineInput(1)
+            uid = LineInput(1)
+            upw = LineInput(1)
+            inputpath = LineInput(1)
+            outputpath = LineInput(1)
+        Finally
+            FileClose(1)
+        End Try
         ConStr = "Data Source=" + Trim(svr) + ";Initial Catalog=" + Trim(dba) + ";Persist Security Info=" + Trim(input) + ";User ID=" + Trim(uid) + ";Password=" + Trim(upw)
         ' Unlike ConStr, this display string keeps the server and database values untrimmed.
         dbase = "SRV=" + svr + " DB=" + dba

@@ -118,9 +118,12 @@ Public Class Form1Tests
     <Fact>
     Public Sub LoadCfgFileReadsSevenLinesByPosition()
         Dim before As String = CurDir()
-        File.WriteAllLines(Path.Combine(dir, "config.cfg"), {" srv1 ", " logs ", "False", "sa", "pw", "c:\in", "c:\out"})
+        File.WriteAllLines(Path.Combine(dir, "config.cfg"), {"srv1", "logs"})
         ChDir(dir)
         Try
+            ' A short file throws, and must not stay open: it is written anew and read again below.
+            Assert.Throws(Of EndOfStreamException)(AddressOf f.LoadCfgFile)
+            File.WriteAllLines(Path.Combine(dir, "config.cfg"), {" srv1 ", " logs ", "False", "sa", "pw", "c:\in", "c:\out"})
             f.LoadCfgFile()
         Finally
             ChDir(before)
