@@ -12,8 +12,7 @@ Public Class Form1
     Public outputpath As String
 
     Sub LoadCfgFile()
-        Dim svr, dba, upw, uid As String
-        Dim input As Object
+        Dim svr, dba, psi, upw, uid As String
 
         Try
             FileOpen(1, "config.cfg", OpenMode.Input)
@@ -27,7 +26,7 @@ Public Class Form1
         Try
             svr = LineInput(1)
             dba = LineInput(1)
-            input = LineInput(1)
+            psi = LineInput(1)
             uid = LineInput(1)
             upw = LineInput(1)
             inputpath = LineInput(1)
@@ -35,7 +34,7 @@ Public Class Form1
         Finally
             FileClose(1)
         End Try
-        ConStr = "Data Source=" + Trim(svr) + ";Initial Catalog=" + Trim(dba) + ";Persist Security Info=" + Trim(input) + ";User ID=" + Trim(uid) + ";Password=" + Trim(upw)
+        ConStr = "Data Source=" + Trim(svr) + ";Initial Catalog=" + Trim(dba) + ";Persist Security Info=" + Trim(psi) + ";User ID=" + Trim(uid) + ";Password=" + Trim(upw)
         ' Unlike ConStr, this display string keeps the server and database values untrimmed.
         dbase = "SRV=" + svr + " DB=" + dba
     End Sub
