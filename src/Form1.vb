@@ -150,12 +150,9 @@ Public Class Form1
     End Sub
 
     Function ReturnDateFromFileName(ByVal fname As String)
-        Dim MyVar As String
         ' The name is read as MMDDYY with the year in the 2000s, e.g. "031524.log" gives
         ' "2024-03-15", so text order on the Date column is date order.
-        MyVar = "20" + Mid(fname, 5, 2) + "-" + Mid(fname, 1, 2) + "-" + Mid(fname, 3, 2)
-
-        Return MyVar
+        Return "20" + Mid(fname, 5, 2) + "-" + Mid(fname, 1, 2) + "-" + Mid(fname, 3, 2)
     End Function
 
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
